@@ -44,8 +44,9 @@ Public Class frmCreatDate2
             End If
 
             ' strDay stays empty unless IsDate accepted the text, so unparsable input still goes
-            ' to the conversion and ends with empty brackets " ()".
-            strWork = Convert_Date2English_string(Me.txtDay.Text, intAdChar) & " (" & strDay & ")"
+            ' to the conversion and ends with an empty Japanese half. The result is "English  &&
+            ' Japanese", the form that Print_Sheet splits on '&'.
+            strWork = Convert_Date2English_string(Me.txtDay.Text, intAdChar) & "  &&  " & strDay
         End If
         ' ------------------------------------------------------------------------------------------------------------------- チェックルーチン ( 日付 ) ---
 

@@ -19,7 +19,7 @@ Public Class frmDoctor
         'レコードが１件もない場合、処理しない
         If Me.dgvData.Rows.Count > 1 Then
             If intDBType = 1 Then
-                Ret = DB_Open_SQL()
+                Ret = Put_Data_SQL()
             Else
                 Ret = Put_Data_Compact()
             End If
@@ -128,6 +128,48 @@ Public Class frmDoctor
         End Try
 
         Ret = DB_Close_Compact()
+    End Function
+    ''' <summary>
+    ''' SQL Server counterpart of Put_Data_Compact: replaces the doctor table with the grid rows,
+    ''' passing the values as parameters.
+    ''' </summary>
+    Private Function Put_Data_SQL() As Integer
+        Dim Ret As Integer
+        Dim iLoop As Integer = 0
+
+        Try
+            'データベースをオープン
+            Ret = DB_Open_SQL()
+            If Ret = 0 Then Ret = Execute_Query("DELETE FROM 医師", 0)
+            If Ret <> 0 Then
+                MessageBox.Show("現在の医師マスタが削除できません。", _
+                                                "エラー発生", _
+                                                MessageBoxButtons.OK, _
+                                                MessageBoxIcon.Warning)
+                Exit Function
+            End If
+            With dgvData
+                For iLoop = 0 To .Rows.Count - 1
+                    ' The blank new-entry row has no name and is skipped, as in Put_Data_Compact.
+                    If .Rows(iLoop).Cells(0).Value IsNot Nothing Then
+                        sqlCmd = New SqlClient.SqlCommand("INSERT INTO 医師(医師名,医師名英,EMAIL) Values (@name,@english,@email)", sqlConn)
+                        sqlCmd.Parameters.AddWithValue("@name", .Rows(iLoop).Cells(0).Value.ToString)
+                        sqlCmd.Parameters.AddWithValue("@english", If(.Rows(iLoop).Cells(1).Value, DBNull.Value))
+                        sqlCmd.Parameters.AddWithValue("@email", If(.Rows(iLoop).Cells(2).Value, DBNull.Value))
+                        sqlCmd.ExecuteNonQuery()
+                    End If
+                Next iLoop
+            End With
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, _
+                            "エラー発生", _
+                            MessageBoxButtons.OK, _
+                            MessageBoxIcon.Warning)
+            Exit Function
+        End Try
+
+        Ret = DB_Close_SQL()
     End Function
     Private Function Set_Data() As Integer
         Dim Ret As Integer = -1

@@ -78,16 +78,17 @@ Partial Public Class frmMain
                 frmOptionDB3.ShowDialog(Me)
             End If
 
-            ' Only the Compact branch loads doctor and master data here. The SQL Server branch
-            ' only builds its connection string.
+            ' Each branch loads the doctor list from its own database. The phrase master is a
+            ' Compact file in either mode, so it is loaded after both.
             If intDBType = 1 Then
                 'DB名設定
                 strConnectionString = Create_Connection()
+                intRtn = Set_DoctorData()
             Else
                 strConnectionStringCE = Create_Connection_Compact()
                 intRtn = Set_DoctorData_Compact()
-                intRtn = Set_MasterData_Compact()
             End If
+            intRtn = Set_MasterData_Compact()
 
             '製品登録情報
             If intUserComplet = 0 Then
@@ -659,6 +660,7 @@ Partial Public Class frmMain
         txtCode.Text = ""
         txtName.Text = ""
         txtFurigana.Text = ""
+        txtRomaji.Text = ""
         txtBirthday.Text = ""
 
         cmbSex.Text = ""
@@ -706,6 +708,10 @@ Partial Public Class frmMain
         txtHib2.Text = ""
         txtHib3.Text = ""
         txtHib4.Text = ""
+        txtPC1.Text = ""
+        txtPC2.Text = ""
+        txtPC3.Text = ""
+        txtPC4.Text = ""
 
         txtMeasles_Date.Text = ""
         txtMeasles_Comment.Text = ""
@@ -715,6 +721,9 @@ Partial Public Class frmMain
 
         txtMumps_Date.Text = ""
         txtMumps_Comment.Text = ""
+
+        txtChickenPOX_Date.Text = ""
+        txtChickenPOX_Comment.Text = ""
 
         txtTuhan.Text = ""
         txtTuhan2.Text = ""

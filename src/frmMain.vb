@@ -55,6 +55,9 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
+        ' The previous patient's boxes are blanked before the record is loaded.
+        Clear_Fields()
+
         strSQL = "SELECT * FROM 予防接種データ"
         ' When both boxes are filled, the patient number wins and the name is ignored.
         If txtSCode.Text.Length > 0 Then        '患者番号
@@ -107,6 +110,8 @@ Partial Public Class frmMain
                      MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
+
+            Clear_Fields()
 
             strSQL = "SELECT 患者マスター.* FROM 患者マスター"
             If txtSCode.Text.Length > 0 Then        '患者番号

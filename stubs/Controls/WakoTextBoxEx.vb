@@ -1,0 +1,26 @@
+' Stand-in for the third-party text box WakoTextBoxEx.WakoTextBoxEx used on every form:
+' a TextBox that takes OnBackColor while it has the focus and OutBackColor when it loses it.
+Imports System.Drawing
+Imports System.Windows.Forms
+
+Namespace WakoTextBoxEx
+
+    Public Class WakoTextBoxEx
+        Inherits TextBox
+
+        Public Property OnBackColor As Color = SystemColors.Window
+        Public Property OutBackColor As Color = SystemColors.Window
+
+        Protected Overrides Sub OnEnter(e As EventArgs)
+            BackColor = OnBackColor
+            MyBase.OnEnter(e)
+        End Sub
+
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            BackColor = OutBackColor
+            MyBase.OnLeave(e)
+        End Sub
+
+    End Class
+
+End Namespace

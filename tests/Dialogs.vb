@@ -1,0 +1,42 @@
+Imports System.Windows.Forms
+
+' Answers the modal forms (dialogs and message boxes) that the program opens while a test runs:
+' each new modal form is recorded by its caption, and handed to the next answer in the queue, or
+' closed when the queue is empty.
+Friend Class Dialogs
+    Implements IDisposable
+
+    Private ReadOnly timer As New Timer With {.Interval = 30}
+    Private ReadOnly answers As New Queue(Of Action(Of Form))
+    Private ReadOnly seen As New HashSet(Of Form)
+    Public ReadOnly Captions As New List(Of String)
+
+    Public Sub New(ParamArray answerList() As Action(Of Form))
+        For Each answer In answerList
+            answers.Enqueue(answer)
+        Next
+        AddHandler timer.Tick, AddressOf Tick
+        timer.Start()
+    End Sub
+
+    Private Sub Tick(sender As Object, e As EventArgs)
+        For Each f In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Modal AndAlso f.Visible AndAlso seen.Add(f) Then
+                Captions.Add(f.Text)
+                Dim answer As Action(Of Form) = If(answers.Count > 0, answers.Dequeue(), Sub(x) x.Close())
+                ' Answered after this tick returns, so an answer may open another modal form.
+                f.BeginInvoke(Sub() answer(f))
+            End If
+        Next
+    End Sub
+
+    ' An answer that clicks the named button of the dialog.
+    Public Shared Function Click(buttonName As String) As Action(Of Form)
+        Return Sub(f) CType(f.Controls.Find(buttonName, True)(0), Button).PerformClick()
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        timer.Dispose()
+    End Sub
+
+End Class
