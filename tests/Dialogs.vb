@@ -10,6 +10,8 @@ Friend Class Dialogs
     Private ReadOnly answers As New Queue(Of Action(Of Form))
     Private ReadOnly seen As New HashSet(Of Form)
     Public ReadOnly Captions As New List(Of String)
+    ' The message of each message box (Mono's message box form keeps it in msgbox_text).
+    Public ReadOnly Messages As New List(Of String)
 
     Public Sub New(ParamArray answerList() As Action(Of Form))
         For Each answer In answerList
@@ -23,6 +25,8 @@ Friend Class Dialogs
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             If f.Modal AndAlso f.Visible AndAlso seen.Add(f) Then
                 Captions.Add(f.Text)
+                Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                If field IsNot Nothing Then Messages.Add(CStr(field.GetValue(f)))
                 Dim answer As Action(Of Form) = If(answers.Count > 0, answers.Dequeue(), Sub(x) x.Close())
                 ' Answered after this tick returns, so an answer may open another modal form.
                 f.BeginInvoke(Sub() answer(f))

@@ -1,0 +1,99 @@
+Imports System.IO
+Imports Mono.Data.Sqlite
+Imports BeltaDor
+
+' Starts and drives the program the way a user does: its settings in the program's ini file, its
+' main window (the default instance that the modules read) opened through the licence dialog.
+Friend Module Program
+
+    Public ReadOnly Property Main As frmMain
+        Get
+            Return BeltaDor.My.MyProject.Forms.frmMain
+        End Get
+    End Property
+
+    Public Sub WriteIni(section As String, key As String, value As String)
+        WritePrivateProfileString(section, key, value, Get_SysFileName())
+    End Sub
+
+    ' A fresh copy of the Vaccination.sdf that the build puts beside the program.
+    Public Function NewCompactDb() As String
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".sdf")
+        File.Copy(Get_AppPath2() & "/Vaccination.sdf", path)
+        Return path
+    End Function
+
+    ' A stand-in host data file made from stubs/Host/host.sql, with the given patients.
+    Public Function NewHostDb(ParamArray patientValues() As String) As String
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mdb")
+        Using cn As New SqliteConnection("Data Source=" & path)
+            cn.Open()
+            Using cmd = cn.CreateCommand()
+                cmd.CommandText = File.ReadAllText(Get_AppPath2() & "/host.sql")
+                For Each values In patientValues
+                    cmd.CommandText &= ";INSERT INTO 患者マスター VALUES (" & values & ")"
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Return path
+    End Function
+
+    ' The stand-in SQL Server that .ci/run starts (see the README).
+    Public Sub UseSqlServer(database As String)
+        Dim server = Environment.GetEnvironmentVariable("BELTADOR_SQLSERVER")
+        Assert.False(String.IsNullOrEmpty(server), "BELTADOR_SQLSERVER is not set: start the SQL Server stand-in as the README says")
+        WriteIni("DataBase", "DBType", "1")
+        WriteIni("SQLServer", "Server", server)
+        WriteIni("SQLServer", "User", Environment.GetEnvironmentVariable("BELTADOR_SQLUSER"))
+        WriteIni("SQLServer", "Password", Environment.GetEnvironmentVariable("BELTADOR_SQLPASSWORD"))
+        WriteIni("SQLServer", "DataBase", database)
+    End Sub
+
+    ' Starts the program on a fresh local database (unless the test chose SQL Server), answering the
+    ' licence dialog with Continue, and returns its main window.
+    Public Function OpenMain(Optional hostDb As String = Nothing) As frmMain
+        WriteIni("Pass", "StartDay", Date.Today.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture))
+        If Get_SysValue("DataBase", "DBType") <> "1" Then
+            WriteIni("DataBase", "DBType", "2")
+            WriteIni("Compact", "DataFile", NewCompactDb())
+        End If
+        WriteIni("Dynamics", "DataFile", If(hostDb, NewHostDb()))
+        Using New Dialogs(Dialogs.Click("cmdContinue"))
+            Main.Show()
+        End Using
+        Return Main
+    End Function
+
+    ' Closes the main window and forgets the settings, as a new start would.
+    Public Sub CloseMain()
+        BeltaDor.My.MyProject.Forms.frmMain = Nothing
+        File.Delete(Get_SysFileName())
+        File.Delete(Get_AppPath2() & "/Vaccination.ini")
+        SolmelioConn?.Close()
+    End Sub
+
+    Private Function Get_SysValue(section As String, key As String) As String
+        Dim sb As New Text.StringBuilder(256)
+        GetPrivateProfileString(section, key, "", sb, sb.Capacity, Get_SysFileName())
+        Return sb.ToString()
+    End Function
+
+    ' Raises a control's protected event method, as Windows Forms does for a user's action.
+    Public Sub Raise(target As Control, eventMethod As String)
+        GetType(Control).GetMethod(eventMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    ' Double-clicks a vaccine box of the main window and answers the entry dialog it opens.
+    Public Function Edit(box As TextBox, ParamArray answers() As Action(Of Form)) As Dialogs
+        Dim d As New Dialogs(answers)
+        Raise(box, "OnDoubleClick")
+        d.Dispose()
+        Return d
+    End Function
+
+    Public Function Find(Of T As Control)(f As Form, name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
+End Module
