@@ -10,6 +10,8 @@ Friend Class Dialogs
     Private ReadOnly answers As New Queue(Of Action(Of Form))
     Private ReadOnly seen As New HashSet(Of Form)
     Public ReadOnly Captions As New List(Of String)
+    ' Mono's Form notes whether its Shown event has been raised.
+    Private Shared ReadOnly shownField As Reflection.FieldInfo = GetType(Form).GetField("shown_raised", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
     ' The message of each message box (Mono's message box form keeps it in msgbox_text).
     Public ReadOnly Messages As New List(Of String)
 
@@ -23,7 +25,8 @@ Friend Class Dialogs
 
     Private Sub Tick(sender As Object, e As EventArgs)
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
-            If f.Modal AndAlso f.Visible AndAlso seen.Add(f) Then
+            ' A form is answered once it is shown, so never while its Load handler pumps messages.
+            If f.Modal AndAlso f.Visible AndAlso CBool(shownField.GetValue(f)) AndAlso seen.Add(f) Then
                 Captions.Add(f.Text)
                 Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 If field IsNot Nothing Then Messages.Add(CStr(field.GetValue(f)))

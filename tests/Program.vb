@@ -16,10 +16,15 @@ Friend Module Program
         WritePrivateProfileString(section, key, value, Get_SysFileName())
     End Sub
 
-    ' A fresh copy of the Vaccination.sdf that the build puts beside the program.
+    ' A fresh copy of the Vaccination.sdf that the build puts beside the program, with one doctor.
     Public Function NewCompactDb() As String
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".sdf")
         File.Copy(Get_AppPath2() & "/Vaccination.sdf", path)
+        Using cn As New SqliteConnection("Data Source=" & path), cmd = cn.CreateCommand()
+            cn.Open()
+            cmd.CommandText = "INSERT INTO 医師 VALUES ('佐藤一郎', 'Ichiro Sato', 'sato@example.jp')"
+            cmd.ExecuteNonQuery()
+        End Using
         Return path
     End Function
 
@@ -59,6 +64,12 @@ Friend Module Program
             WriteIni("Compact", "DataFile", NewCompactDb())
         End If
         WriteIni("Dynamics", "DataFile", If(hostDb, NewHostDb()))
+        Return Reopen()
+    End Function
+
+    ' Closes the main window and starts the program again with the same settings.
+    Public Function Reopen() As frmMain
+        BeltaDor.My.MyProject.Forms.frmMain = Nothing
         Using New Dialogs(Dialogs.Click("cmdContinue"))
             Main.Show()
         End Using
@@ -90,6 +101,38 @@ Friend Module Program
         Raise(box, "OnDoubleClick")
         d.Dispose()
         Return d
+    End Function
+
+    ' Fills the patient boxes and prints (preview off) as a user does, with the first doctor listed.
+    Public Sub PrintPatient(f As frmMain, code As String, name As String, furigana As String, ParamArray doses() As TextBox)
+        f.txtCode.Text = code
+        f.txtName.Text = name
+        f.txtFurigana.Text = furigana
+        f.cmbSex.Text = "男"
+        f.txtBirthday.Text = "H14.12.27"
+        f.txtRomaji.Text = Convert_Romaji(furigana)
+        f.cmbDoctor.Text = "01佐藤一郎"
+        For Each box In doses
+            box.Text = "March 1, 2003  &&  2003/03/01"
+        Next
+        f.chkPreview.Checked = False
+        f.cmdPrint.PerformClick()
+    End Sub
+
+    ' Answers the program's file dialog (Get_FileName) with a path, as a user types it and presses Open.
+    Public Sub ChooseFile(dlg As Form, path As String)
+        Dim all = Descendants(dlg).ToList()
+        all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+        all.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+    End Sub
+
+    Private Iterator Function Descendants(parent As Control) As IEnumerable(Of Control)
+        For Each c As Control In parent.Controls
+            Yield c
+            For Each d In Descendants(c)
+                Yield d
+            Next
+        Next
     End Function
 
     Public Function Find(Of T As Control)(f As Form, name As String) As T
