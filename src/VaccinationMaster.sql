@@ -12,5 +12,5 @@ INSERT INTO 変換マスタ (分類, 日本文, 英文) VALUES (2, '%日付% 接
 INSERT INTO 変換マスタ (分類, 日本文, 英文) VALUES (2, '%日付% 接種済み（瘢痕なし）', 'Vaccinated on %DATE% (no scar)');
 INSERT INTO 変換マスタ (分類, 日本文, 英文) VALUES (3, 'EIA法 IgG', 'EIA IgG');
 INSERT INTO 変換マスタ (分類, 日本文, 英文) VALUES (3, 'HI法', 'HI');
-INSERT INTO 変換マスタ (分類, 日本文, 英文) VALUES (5, '胸部X線検査（%日付%）異常なし。', ' Chest X-ray on %DATE%: normal.');
-INSERT INTO 変換マスタ (分類, 日本文, 英文) VALUES (5, '結核の症状なし。', ' No symptoms of tuberculosis.');
+INSERT INTO 変換マスタ (分類, 日本文, 英文) VALUES (5, '胸部X線検査（%日付%）異常なし。', 'Chest X-ray on %DATE%: normal.');
+INSERT INTO 変換マスタ (分類, 日本文, 英文) VALUES (5, '結核の症状なし。', 'No symptoms of tuberculosis.');
