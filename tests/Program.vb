@@ -63,7 +63,9 @@ Friend Module Program
             WriteIni("DataBase", "DBType", "2")
             WriteIni("Compact", "DataFile", NewCompactDb())
         End If
-        WriteIni("Dynamics", "DataFile", If(hostDb, NewHostDb()))
+        ' The host setting lives in the ini beside the starting exe (the test host's, here).
+        strSolmelioDBName = If(hostDb, NewHostDb())
+        Put_Sys_Solmelio()
         Return Reopen()
     End Function
 
@@ -80,6 +82,7 @@ Friend Module Program
     Public Sub CloseMain()
         BeltaDor.My.MyProject.Forms.frmMain = Nothing
         File.Delete(Get_SysFileName())
+        File.Delete(Application.StartupPath & "/" & Get_AppExeName2() & ".ini")
         File.Delete(Get_AppPath2() & "/Vaccination.ini")
         SolmelioConn?.Close()
     End Sub
