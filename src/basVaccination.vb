@@ -714,6 +714,18 @@ Module basVaccination
                 strSQL1 = strSQL1 & ",[HepA3]"
                 strSQL2 = strSQL2 & ",'" & Convert_SQLText(.txtHA3.Text) & "'"
             End If
+            If .txtHPV1.Text.Length > 0 Then
+                strSQL1 = strSQL1 & ",[HPV1]"
+                strSQL2 = strSQL2 & ",'" & Convert_SQLText(.txtHPV1.Text) & "'"
+            End If
+            If .txtHPV2.Text.Length > 0 Then
+                strSQL1 = strSQL1 & ",[HPV2]"
+                strSQL2 = strSQL2 & ",'" & Convert_SQLText(.txtHPV2.Text) & "'"
+            End If
+            If .txtHPV3.Text.Length > 0 Then
+                strSQL1 = strSQL1 & ",[HPV3]"
+                strSQL2 = strSQL2 & ",'" & Convert_SQLText(.txtHPV3.Text) & "'"
+            End If
 
             If .txtDoc1.Text.Length > 0 Then
                 strSQL1 = strSQL1 & ",[狂犬病1]"
@@ -1261,6 +1273,15 @@ Module basVaccination
                         If SqlCeResultSet("HepA3").ToString.Trim.Length > 0 Then
                             .txtHA3.Text = SqlCeResultSet("HepA3").ToString.Trim
                         End If
+                        If SqlCeResultSet("HPV1").ToString.Trim.Length > 0 Then
+                            .txtHPV1.Text = SqlCeResultSet("HPV1").ToString.Trim
+                        End If
+                        If SqlCeResultSet("HPV2").ToString.Trim.Length > 0 Then
+                            .txtHPV2.Text = SqlCeResultSet("HPV2").ToString.Trim
+                        End If
+                        If SqlCeResultSet("HPV3").ToString.Trim.Length > 0 Then
+                            .txtHPV3.Text = SqlCeResultSet("HPV3").ToString.Trim
+                        End If
 
                         If SqlCeResultSet("狂犬病1").ToString.Trim.Length > 0 Then
                             .txtDoc1.Text = SqlCeResultSet("狂犬病1").ToString.Trim
@@ -1511,6 +1532,15 @@ Module basVaccination
                         End If
                         If sqlDataRdr("HepA3").ToString.Trim.Length > 0 Then
                             .txtHA3.Text = sqlDataRdr("HepA3").ToString.Trim
+                        End If
+                        If sqlDataRdr("HPV1").ToString.Trim.Length > 0 Then
+                            .txtHPV1.Text = sqlDataRdr("HPV1").ToString.Trim
+                        End If
+                        If sqlDataRdr("HPV2").ToString.Trim.Length > 0 Then
+                            .txtHPV2.Text = sqlDataRdr("HPV2").ToString.Trim
+                        End If
+                        If sqlDataRdr("HPV3").ToString.Trim.Length > 0 Then
+                            .txtHPV3.Text = sqlDataRdr("HPV3").ToString.Trim
                         End If
 
                         If sqlDataRdr("狂犬病1").ToString.Trim.Length > 0 Then

@@ -19,7 +19,7 @@ Public Class CompactTests
     Public Sub PrintSavesTheRecordAndTheSearchLoadsItBack()
         Dim f = OpenMain()
         strSaveForderName = ""
-        PrintPatient(f, "1001", "山田 太郎", "ﾔﾏﾀﾞ ﾀﾛｳ", f.txtDPT1)
+        PrintPatient(f, "1001", "山田 太郎", "ﾔﾏﾀﾞ ﾀﾛｳ", f.txtDPT1, f.txtHPV1)
 
         For Each key In {({"1001", ""}), ({"", "山田 太郎"}), ({"", "やまだ たろう"})}
             f = Reopen()
@@ -31,6 +31,7 @@ Public Class CompactTests
             Assert.Equal("H14.12.27", f.txtBirthday.Text)
             Assert.Equal("01佐藤一郎", f.cmbDoctor.Text)
             Assert.Equal("March 1, 2003  &&  2003/03/01", f.txtDPT1.Text)
+            Assert.Equal("March 1, 2003  &&  2003/03/01", f.txtHPV1.Text)
         Next
 
         Dim d = Search(f, "9999", "")

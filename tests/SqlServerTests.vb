@@ -51,7 +51,7 @@ Public Class SqlServerTests
         Dim f = OpenMain()
         strSaveForderName = ""
         strDoctorName(1) = "佐藤一郎" : strDoctorName_English(1) = "Ichiro Sato"
-        PrintPatient(f, "2001", "山田 太郎", "ﾔﾏﾀﾞ ﾀﾛｳ", f.txtHib1)
+        PrintPatient(f, "2001", "山田 太郎", "ﾔﾏﾀﾞ ﾀﾛｳ", f.txtHib1, f.txtHPV1)
 
         f = Reopen()
         Dim d As New Dialogs()
@@ -59,7 +59,7 @@ Public Class SqlServerTests
         f.cmdSearch.PerformClick()
         d.Dispose()
         Assert.Empty(d.Captions)
-        Assert.Equal({"山田 太郎", "H14.12.27", "March 1, 2003  &&  2003/03/01"}, {f.txtName.Text, f.txtBirthday.Text, f.txtHib1.Text})
+        Assert.Equal({"山田 太郎", "H14.12.27", "March 1, 2003  &&  2003/03/01", "March 1, 2003  &&  2003/03/01"}, {f.txtName.Text, f.txtBirthday.Text, f.txtHib1.Text, f.txtHPV1.Text})
 
         Dim found = ""
         d = New Dialogs(Sub(dlg)
