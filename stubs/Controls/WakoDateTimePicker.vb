@@ -1,7 +1,8 @@
 ' Stand-in for the third-party date picker WakoDateTimePicker.WakoDateTimePicker (issue day,
 ' search period): a DateTimePicker whose Value also takes Nothing, meaning "no date". While no
 ' date is set it shows blank, Value reads back Nothing (Date.MinValue) and Text reads "".
-' Setting a date, or the user picking one, shows the date again in the designer's Format.
+' Setting a date, or the user opening the calendar to pick one, shows the date again in the
+' designer's Format, so a pick of the date already underneath (today) shows too.
 Imports System.Windows.Forms
 
 Namespace WakoDateTimePicker
@@ -56,7 +57,8 @@ Namespace WakoDateTimePicker
             End Set
         End Property
 
-        Private Sub ShowDate()
+        ' Mono raises DropDown without calling OnDropDown, and never raises CloseUp.
+        Private Sub ShowDate() Handles Me.DropDown
             If blank Then
                 blank = False
                 MyBase.Format = dateFormat
@@ -66,11 +68,6 @@ Namespace WakoDateTimePicker
         Protected Overrides Sub OnValueChanged(e As EventArgs)
             ShowDate()
             MyBase.OnValueChanged(e)
-        End Sub
-
-        Protected Overrides Sub OnCloseUp(e As EventArgs)
-            ShowDate()
-            MyBase.OnCloseUp(e)
         End Sub
 
     End Class
