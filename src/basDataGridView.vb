@@ -31,11 +31,11 @@ Public Module basDataGridView
 
         ' 終了コード
         SetColInfo = 0
+        Dim wsr As System.IO.StreamReader = Nothing
 
         Try
 
             Dim wcolWidths As ColWidths
-            Dim wsr As System.IO.StreamReader
             Dim wxmls As System.Xml.Serialization.XmlSerializer
             Dim wstrFileName As String
             Dim wintIx As Integer
@@ -69,6 +69,7 @@ Public Module basDataGridView
             If wsr IsNot Nothing Then wsr.Close()
 
         Catch ex As Exception
+            If wsr IsNot Nothing Then wsr.Close()
             SetColInfo = -1
         End Try
 

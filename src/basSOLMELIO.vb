@@ -171,7 +171,8 @@ Module basSOLMELIO
         strWDayQ = " WHERE 受診.カルテ番号=" & CStr(Val(strWCode)) & " AND 受診.受診日<'" & Replace(strWDay, "'", "''") & "'"
 
         intRtn = Execute_Query_Solmelio(strWSQL & strWDayQ & " group by 受診.受診日 ORDER BY 受診.受診日 DESC", 1)
-        If SolmelioDataRdr IsNot Nothing AndAlso SolmelioDataRdr.HasRows Then
+        ' A failed query leaves the reader of an earlier query, already closed, so it is not read.
+        If intRtn = 0 AndAlso SolmelioDataRdr IsNot Nothing AndAlso SolmelioDataRdr.HasRows Then
             ' Only the first row, the newest date, is read.
             Do While SolmelioDataRdr.Read
                 Get_ZenkaiSyohoDay = CStr(SolmelioDataRdr("受診日").ToString)

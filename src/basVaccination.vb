@@ -24,7 +24,8 @@ Module basVaccination
     ' --- 医師情報 ---
     Public strDoctorName(20) As String
     ''' <summary>
-    ''' The doctor arrays have slots 0 to 20. The loaders fill them from 1, and slot 0 stays empty.
+    ''' The doctor arrays have slots 0 to 20. The loaders fill them from 1; slot 0 holds only the
+    ''' names of a loaded record whose doctor is not in the table.
     ''' </summary>
     Public strDoctorName_English(20) As String
     Public strDoctor_Email(20) As String
@@ -389,10 +390,11 @@ Module basVaccination
                     ' opened, since FileStream does not create missing directories.
                     intWResult = Create_Forder(strTempForderName)
                     ' The stream is opened after the printout has been sent, so a failure here can
-                    ' leave a printed certificate without a saved copy.
-                    Dim stream1 As New IO.FileStream(strTempFileName, IO.FileMode.OpenOrCreate)
-                    .Out.PDF(stream1)
-                    stream1.Close()
+                    ' leave a printed certificate without a saved copy. An earlier copy of the same
+                    ' day is overwritten whole, and the stream is closed even if the export fails.
+                    Using stream1 As New IO.FileStream(strTempFileName, IO.FileMode.Create)
+                        .Out.PDF(stream1)
+                    End Using
                 End If
             End If
         End With
@@ -797,6 +799,9 @@ Module basVaccination
         '
         ' --- SQL文の設定 ---
         intWResult = DB_Open_Compact()
+        ' The delete and the insert run in one transaction: without the commit, the close rolls
+        ' the delete back and the old record stays.
+        If intWResult = 0 Then SqlCeCmd.Transaction = SqlCeConn.BeginTransaction()
         '
         strSQL = "DELETE FROM 予防接種データ WHERE 患者番号='" & Convert_SQLText(strWCode) & "'"
         ' The old row for this patient number is deleted before the insert, so saving again
@@ -804,6 +809,7 @@ Module basVaccination
         intWResult = Execute_Query_Compact2(strSQL, 0)
         '
         intWResult = Execute_Query_Compact2(strWData, 0)
+        If intWResult = 0 Then SqlCeCmd.Transaction.Commit()
         intWResult = DB_Close_Compact()
         '
     End Function
@@ -824,12 +830,15 @@ Module basVaccination
         '
         ' --- SQL文の設定 ---
         intWResult = DB_Open_SQL()
+        ' As in Save_Data_Compact, the close rolls the delete back unless the insert committed.
+        If intWResult = 0 Then sqlCmd.Transaction = sqlConn.BeginTransaction()
         '
         strSQL = "DELETE FROM 予防接種データ WHERE 患者番号='" & Convert_SQLText(strWCode) & "'"
         ' The old row for this patient number is deleted before the insert, so saving again
         ' replaces the record and keeps one row per patient.
         intWResult = Execute_Query(strSQL, 0)
         intWResult = Execute_Query(strWData, 0)
+        If intWResult = 0 Then sqlCmd.Transaction.Commit()
         intWResult = DB_Close_SQL()
         '
     End Function
@@ -896,6 +905,7 @@ Module basVaccination
                 intResult = DB_Close_SQL()
             End If
         Catch ex As Exception
+            intResult = DB_Close_SQL()
             Return -1
         End Try
         '
@@ -958,6 +968,7 @@ Module basVaccination
                 intResult = DB_Close_Compact()
             End If
         Catch ex As Exception
+            intResult = DB_Close_Compact()
             Return -1
         End Try
         '
@@ -1052,6 +1063,7 @@ Module basVaccination
                 intResult = DB_Close_Compact()
             End If
         Catch ex As Exception
+            intResult = DB_Close_Compact()
             Set_MasterData_Compact = -1
         End Try
             ' This restore must stay outside the Try so the Compact connection string is put back
@@ -1126,7 +1138,9 @@ Module basVaccination
                             ' because Print_Sheet and Save_Data read the slot back from the first
                             ' two characters. When the name is not in the table, Get_DoctorNumber
                             ' gives 0, so the text becomes "00" plus the name and refers to slot
-                            ' 0, which the loaders leave empty.
+                            ' 0, which the doctor loaders leave empty; the record's names are put
+                            ' there, so printing and saving it again keep them.
+                            If intResult = 0 Then strDoctorName(0) = strDoctor : strDoctorName_English(0) = strDoctor2(0).Trim
                             .cmbDoctor.Text = intResult.ToString("00") & strDoctor
                         End If
                         If SqlCeResultSet("DPT1").ToString.Trim.Length > 0 Then
@@ -1321,6 +1335,7 @@ Module basVaccination
             End If
             intResult = DB_Close_Compact()
         Catch ex As Exception
+            intResult = DB_Close_Compact()
             Return -1
         End Try
         '
@@ -1387,7 +1402,9 @@ Module basVaccination
                             ' because Print_Sheet and Save_Data read the slot back from the first
                             ' two characters. When the name is not in the table, Get_DoctorNumber
                             ' gives 0, so the text becomes "00" plus the name and refers to slot
-                            ' 0, which the loaders leave empty.
+                            ' 0, which the doctor loaders leave empty; the record's names are put
+                            ' there, so printing and saving it again keep them.
+                            If intResult = 0 Then strDoctorName(0) = strDoctor : strDoctorName_English(0) = strDoctor2(0).Trim
                             .cmbDoctor.Text = intResult.ToString("00") & strDoctor
                         End If
                         If sqlDataRdr("DPT1").ToString.Trim.Length > 0 Then
@@ -1581,6 +1598,7 @@ Module basVaccination
             End If
             intResult = DB_Close_SQL()
         Catch ex As Exception
+            intResult = DB_Close_SQL()
             Return -1
         End Try
         '
@@ -1676,7 +1694,7 @@ Module basVaccination
         Dim strTempDBName() As String
         '
         Dim intResult As Integer = 0
-        ' Sets intResult from the first marker file found in the application folder: orca.dat
+        ' Returns the type from the first marker file found in the application folder: orca.dat
         ' gives 1, medicom.dat 2, solmelio.dat 3, and none of them gives 4.
         Dim strFileName_ORCA As String
         Dim strFileName_MedicomKai As String
@@ -1705,6 +1723,7 @@ Module basVaccination
                 intResult = 4
             End If
         '
+        Get_Host_Type = intResult
     End Function
 
 End Module

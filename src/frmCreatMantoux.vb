@@ -60,8 +60,8 @@ Public Class frmCreatMantoux
 
             intEnd = Me.dgvData.Rows.Count - 1
             '英文
+            ' strMantJpn keeps the Japanese result sentence set above, and the presets follow it.
             strMantEng = ""
-            strMantJpn = ""
             With Me.dgvData
                 For intStart = 0 To intEnd
                     ' Row i is read as preset entry i+1, so grid rows must keep array order.

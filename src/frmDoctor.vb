@@ -53,6 +53,9 @@ Public Class frmDoctor
         Try
             'データベースをオープン
             Ret = DB_Open_Compact()
+            ' The delete and the inserts run in one transaction: closing without the commit at the
+            ' end rolls them back, so a failure keeps the old rows.
+            If Ret = 0 Then SqlCeCmd.Transaction = SqlCeConn.BeginTransaction()
             '------------------------------------------------------------
             '          医師マスタ処理
             '------------------------------------------------------------
@@ -99,13 +102,12 @@ Public Class frmDoctor
                                                      & str医師名英 & "," _
                                                      & strEmail & ")"
                             Ret = Execute_Query_Compact2(Sql_Msg & SubSql_Msg, 0)
-                            ' The table was already emptied, so a failed insert leaves only the
-                            ' rows inserted before it.
                             If Ret = -1 Then
                                 MessageBox.Show("データが保存できません。", _
                                                 "エラー発生", _
                                                 MessageBoxButtons.OK, _
                                                 MessageBoxIcon.Warning)
+                                Ret = DB_Close_Compact()
                                 Exit Function
                             End If
                         End If
@@ -116,14 +118,17 @@ Public Class frmDoctor
                                                 "エラー発生", _
                                                 MessageBoxButtons.OK, _
                                                 MessageBoxIcon.Warning)
+                Ret = DB_Close_Compact()
                 Exit Function
             End If
+            SqlCeCmd.Transaction.Commit()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, _
                             "エラー発生", _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Warning)
+            Ret = DB_Close_Compact()
             Exit Function
         End Try
 
@@ -140,19 +145,22 @@ Public Class frmDoctor
         Try
             'データベースをオープン
             Ret = DB_Open_SQL()
+            ' One transaction, as in Put_Data_Compact; the inserts take it from sqlCmd.
+            If Ret = 0 Then sqlCmd.Transaction = sqlConn.BeginTransaction()
             If Ret = 0 Then Ret = Execute_Query("DELETE FROM 医師", 0)
             If Ret <> 0 Then
                 MessageBox.Show("現在の医師マスタが削除できません。", _
                                                 "エラー発生", _
                                                 MessageBoxButtons.OK, _
                                                 MessageBoxIcon.Warning)
+                Ret = DB_Close_SQL()
                 Exit Function
             End If
             With dgvData
                 For iLoop = 0 To .Rows.Count - 1
                     ' The blank new-entry row has no name and is skipped, as in Put_Data_Compact.
                     If .Rows(iLoop).Cells(0).Value IsNot Nothing Then
-                        sqlCmd = New SqlClient.SqlCommand("INSERT INTO 医師(医師名,医師名英,EMAIL) Values (@name,@english,@email)", sqlConn)
+                        sqlCmd = New SqlClient.SqlCommand("INSERT INTO 医師(医師名,医師名英,EMAIL) Values (@name,@english,@email)", sqlConn, sqlCmd.Transaction)
                         sqlCmd.Parameters.AddWithValue("@name", .Rows(iLoop).Cells(0).Value.ToString)
                         sqlCmd.Parameters.AddWithValue("@english", If(.Rows(iLoop).Cells(1).Value, DBNull.Value))
                         sqlCmd.Parameters.AddWithValue("@email", If(.Rows(iLoop).Cells(2).Value, DBNull.Value))
@@ -160,12 +168,14 @@ Public Class frmDoctor
                     End If
                 Next iLoop
             End With
+            sqlCmd.Transaction.Commit()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, _
                             "エラー発生", _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Warning)
+            Ret = DB_Close_SQL()
             Exit Function
         End Try
 

@@ -133,7 +133,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             ' A connection failure shows its own dialog and sets SolmelioConnOpen to False. Any other
             ' exception is shown with its own message.
-            If ex.Message.IndexOf("接続の確立に失敗") > 0 Then
+            If ex.Message.IndexOf("接続の確立に失敗") >= 0 Then
                 MessageBox.Show("Dynamicsに接続できません。", "ORCA接続エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 SolmelioConnOpen = False
             Else

@@ -136,13 +136,13 @@ Partial Public Class frmMain
 
 
             intFncRet = Execute_Query_Solmelio(strSQL & strWhere, 1)
-            If Not SolmelioDataRdr Is Nothing AndAlso SolmelioDataRdr.HasRows Then
+            If intFncRet <> 0 Then
+                MessageBox.Show("Dynamicsに接続できません。", "ORCA接続エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            ElseIf Not SolmelioDataRdr Is Nothing AndAlso SolmelioDataRdr.HasRows Then
                 ' Every matching row overwrites the same fields, so when several patients match,
                 ' the last row read is the one shown.
                 Do Until Not SolmelioDataRdr.Read
-                    ' The number comes from the search box, not the row, so a name search leaves
-                    ' txtCode empty.
-                    txtCode.Text = txtSCode.Text                 'カルテ番号
+                    txtCode.Text = SolmelioDataRdr("カルテ番号").ToString                 'カルテ番号
                     If Not IsDBNull(SolmelioDataRdr("氏名")) Then txtName.Text = SolmelioDataRdr("氏名").ToString.Trim '氏名
                     If Not IsDBNull(SolmelioDataRdr("フリガナ")) Then txtFurigana.Text = StrConv(SolmelioDataRdr("フリガナ").ToString.Trim, VbStrConv.Narrow Or VbStrConv.Katakana) 'フリガナ
                     ' Any code other than "1", including a null, is shown as female.
@@ -171,7 +171,9 @@ Partial Public Class frmMain
             End If
 
         Catch ex As Exception
-
+            ' A column that can't be read leaves no half-filled patient behind.
+            Clear_Fields()
+            MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
     End Sub

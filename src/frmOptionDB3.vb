@@ -21,7 +21,7 @@ Public Class frmOptionDB3
 
         If optCompact.Checked = True Then
             strDBFileNameCE = txtDB.Text
-            txtPass.Text = strSQLCEPassword
+            strSQLCEPassword = txtPass.Text
 
             ' 2 means Compact and 1 means SQL Server; on load, any value other than 2 opens as SQL
             ' Server.

@@ -79,7 +79,7 @@ Public Class frmSearch
         If dgvData.Rows.Count = 0 Then Exit Sub
 
         ' This is only the suggested name. The user chooses the actual path in the dialog.
-        strFile = "予防接種証明書-" + DateTime.Now.ToString("yyyyMMdd-hhmmss") + ".csv"
+        strFile = "予防接種証明書-" + DateTime.Now.ToString("yyyyMMdd-HHmmss") + ".csv"
         strPath = Get_FileName(strFile, Get_AppPath2(), "CSVファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*", "保存ファイル名")
 
         ' An empty path from the dialog means no file was chosen, so nothing is exported.
@@ -158,7 +158,9 @@ Public Class frmSearch
         End If
 
         ' intDBType 1 uses the SQL Server path, and anything else uses SQL Server Compact. Each
-        ' branch opens, fills the grid and closes its own connection, in that order.
+        ' branch opens, fills the grid and closes its own connection, in that order. The loaders
+        ' let the window handle input between rows, so the button is off until they finish.
+        cmdSearch.Enabled = False
         If intDBType = 1 Then
             Res = DB_Open_SQL()
             Res = Set_Data2(strSQL & strCondition)
@@ -168,6 +170,7 @@ Public Class frmSearch
             Res = Set_Data(strSQL & strCondition)
             Res = DB_Close_Compact()
         End If
+        cmdSearch.Enabled = True
     End Sub
 
     Private Sub frmSearch_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load

@@ -71,7 +71,7 @@ Public Class CommonTests
         Assert.Equal("January 10, 2003  &&  2003/01/10", f.txtHib1.Text)
         Assert.Equal("Vaccinated on April 1, 2003 (scar present)  &&  2003/04/01 接種済み（瘢痕あり）", f.txtBCGComment.Text)
         Assert.Equal("EIA IgG  12.0 ( Positive 陽性) , May 1, 2010", f.txtMeasles_Comment.Text)
-        Assert.Equal("Tested negative in the tuberculin test (induration:major axis of 12 mm) on May 1, 2010.Chest X-ray on May 8, 2010: normal. && 胸部X線検査（2010/05/08）異常なし。", f.txtTuhan2.Text)
+        Assert.Equal("Tested negative in the tuberculin test (induration:major axis of 12 mm) on May 1, 2010.Chest X-ray on May 8, 2010: normal. && ツベリクリン反応は、陰性でした。胸部X線検査（2010/05/08）異常なし。", f.txtTuhan2.Text)
     End Sub
 
     <Fact>
@@ -106,6 +106,17 @@ Public Class CommonTests
         Assert.Equal("19800102", CovertData_YYYYMMDD2("S55/1/2", ""))
         Assert.Equal("2002-12-27", CovertData_YYYYMMDD2("2002/12/27", "-"))
         Assert.Equal("", CovertData_YYYYMMDD2("", ""))
+    End Sub
+
+    <Fact>
+    Public Sub TheHostTypeComesFromTheMarkerFile()
+        Assert.Equal(4, Get_Host_Type())
+        File.WriteAllText(Get_AppPath2() & "/medicom.dat", "")
+        Try
+            Assert.Equal(2, Get_Host_Type())
+        Finally
+            File.Delete(Get_AppPath2() & "/medicom.dat")
+        End Try
     End Sub
 
     <Fact>

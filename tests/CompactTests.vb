@@ -1,4 +1,5 @@
 Imports System.IO
+Imports Mono.Data.Sqlite
 Imports BeltaDor
 
 ' The record jobs on the local (SQL Server Compact) database (issue 5) and the search that starts
@@ -54,6 +55,61 @@ Public Class CompactTests
         Assert.Equal("", f.txtDPT1.Text)
         Assert.Equal("", f.txtPC1.Text)
         Assert.Equal("SUZUKI HANAKO", f.txtRomaji.Text)
+    End Sub
+
+    ' The real engine refuses text longer than its NVARCHAR column; SQLite needs a trigger for that.
+    Private Sub LimitLength(table As String, column As String, max As Integer)
+        Using cn As New SqliteConnection("Data Source=" & strDBFileNameCE), cmd = cn.CreateCommand()
+            cn.Open()
+            cmd.CommandText = "CREATE TRIGGER " & column & "_length BEFORE INSERT ON " & table & " WHEN length(NEW." & column & ") > " & max &
+                              " BEGIN SELECT RAISE(ABORT, 'String or binary data would be truncated.'); END"
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AFailedSaveKeepsTheOldRecordAndTheOldDoctors()
+        Dim f = OpenMain()
+        strSaveForderName = ""
+        PrintPatient(f, "1001", "山田 太郎", "ﾔﾏﾀﾞ ﾀﾛｳ", f.txtDPT1)
+        LimitLength("予防接種データ", "DPT1", 1000)
+        LimitLength("医師", "医師名", 100)
+        f.txtDPT1.Text = New String("x"c, 1000) & "  &&  2003/03/01"
+        f.cmdPrint.PerformClick()
+
+        f = Reopen()
+        Search(f, "1001", "")
+        Assert.Equal("March 1, 2003  &&  2003/03/01", f.txtDPT1.Text)
+
+        Dim d As New Dialogs(Sub(dlg)
+                                 Find(Of DataGridView)(dlg, "dgvData").Rows(0).Cells(0).Value = New String("x"c, 101)
+                                 Find(Of Button)(dlg, "cmdSave").PerformClick()
+                             End Sub)
+        f.mnuToolDoctor.PerformClick()
+        d.Dispose()
+        Assert.Equal({"データが保存できません。"}, d.Messages)
+        Assert.Equal({"01佐藤一郎"}, Reopen().cmbDoctor.Items.Cast(Of String))
+    End Sub
+
+    <Fact>
+    Public Sub ARecordKeepsItsDoctorAfterTheDoctorLeftTheList()
+        Dim f = OpenMain()
+        strSaveForderName = ""
+        PrintPatient(f, "1001", "山田 太郎", "ﾔﾏﾀﾞ ﾀﾛｳ")
+        Dim d As New Dialogs(Sub(dlg)
+                                 Find(Of DataGridView)(dlg, "dgvData").Rows(0).Cells(0).Value = "高橋二郎"
+                                 Find(Of Button)(dlg, "cmdSave").PerformClick()
+                             End Sub)
+        f.mnuToolDoctor.PerformClick()
+        d.Dispose()
+
+        f = Reopen()
+        Search(f, "1001", "")
+        Assert.Equal("00佐藤一郎", f.cmbDoctor.Text)
+        f.cmdPrint.PerformClick()
+        f = Reopen()
+        Search(f, "1001", "")
+        Assert.Equal("00佐藤一郎", f.cmbDoctor.Text)
     End Sub
 
     <Fact>
@@ -126,13 +182,20 @@ Public Class CompactTests
                 run("", "", #2026/12/05#, #2026/12/31#, "")
                 run("", "", Nothing, Nothing, "高橋")
                 Find(Of Button)(dlg, "cmdOut").PerformClick()
+                ' A second click while the rows load does not start another search.
+                Dim clicked = False
+                AddHandler grid.RowsAdded, Sub()
+                                               If Not clicked Then clicked = True : Find(Of Button)(dlg, "cmdSearch").PerformClick()
+                                           End Sub
+                run("", "", Nothing, Nothing, "")
                 dlg.Close()
             End Sub,
             Sub(fileDialog) ChooseFile(fileDialog, csv))
         f.mnuHistorySearch.PerformClick()
         d.Dispose()
 
-        Assert.Equal({"1001", "1001,1002,1003", "1002,1003", "1002,1003", "1003"}, found)
+        Assert.Equal({"1001", "1001,1002,1003", "1002,1003", "1002,1003", "1003", "1001,1002,1003"}, found)
+        Assert.DoesNotContain("エラー発生", d.Captions)
         Dim lines = File.ReadAllLines(csv)
         Assert.StartsWith("患者番号,氏名,性,生年月日,フリガナ,", lines(0))
         Assert.StartsWith("1003,山本 花子,男,H14.12.27,ﾔﾏﾓﾄ ﾊﾅｺ,", lines(1))
@@ -140,7 +203,7 @@ Public Class CompactTests
     End Sub
 
     <Fact>
-    Public Sub TheConnectionTestFailsOnAMissingFile()
+    Public Sub TheDatabaseDialogTestsTheConnectionAndSavesTheFile()
         Dim f = OpenMain()
         Dim d As New Dialogs(Sub(dlg)
                                  Find(Of RadioButton)(dlg, "optCompact").Checked = True
@@ -148,12 +211,16 @@ Public Class CompactTests
                                  Find(Of Button)(dlg, "cmdTest").PerformClick()
                                  Find(Of TextBox)(dlg, "txtDB").Text = Get_AppPath2() & "\Vaccination.sdf"
                                  Find(Of Button)(dlg, "cmdTest").PerformClick()
-                                 dlg.Close()
+                                 Find(Of TextBox)(dlg, "txtPass").Text = "new password"
+                                 Find(Of Button)(dlg, "cmdSave").PerformClick()
                              End Sub)
         f.mnuToolDB.PerformClick()
         d.Dispose()
 
         Assert.Equal({"接続できません", "正常に接続できました。"}, d.Messages)
+        strDBFileNameCE = "" : strSQLCEPassword = ""
+        Get_Sys_Compact()
+        Assert.Equal({Get_AppPath2() & "\Vaccination.sdf", "new password"}, {strDBFileNameCE, strSQLCEPassword})
     End Sub
 
 End Class

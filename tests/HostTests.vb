@@ -30,7 +30,7 @@ Public Class HostTests
     Public Sub TheHostSearchByAHiraganaNameMatchesTheReading()
         Dim f = OpenWithHostPatient()
         SearchHost(f, "", "すずき　はなこ")
-        Assert.Equal({"", "鈴木 花子", "ｽｽﾞｷ ﾊﾅｺ", "女", "H3/8/5"},
+        Assert.Equal({"1002", "鈴木 花子", "ｽｽﾞｷ ﾊﾅｺ", "女", "H3/8/5"},
                      {f.txtCode.Text, f.txtName.Text, f.txtFurigana.Text, f.cmbSex.Text, f.txtBirthday.Text})
     End Sub
 
@@ -39,6 +39,15 @@ Public Class HostTests
         Dim f = OpenWithHostPatient()
         Assert.Equal({"患者未登録"}, SearchHost(f, "1001 OR 1=1", "").Captions)
         Assert.Equal("", f.txtName.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ALostHostConnectionIsReported()
+        Dim f = OpenWithHostPatient()
+        SearchHost(f, "1001", "")
+        SolmelioConn.Close()
+        Assert.Equal({"Dynamicsに接続できません。"}, SearchHost(f, "1002", "").Messages)
+        Assert.Equal("", Get_ZenkaiSyohoDay("1001", "20261216"))
     End Sub
 
     <Fact>

@@ -14,7 +14,8 @@ Public Class PrintTests
         f.txtHib2.Text = "May 1, 2003  &&  2003/05/01"
         PrintPatient(f, "1001", "山田 太郎", "ﾔﾏﾀﾞ ﾀﾛｳ", f.txtDPT2)
 
-        Dim saved = File.ReadAllText(strSaveForderName & "/000001000/000001000/000001001/予防接種証明書-" & f.txtCreateDay.Text.Replace("/", "") & ".pdf")
+        Dim pdf = strSaveForderName & "/000001000/000001000/000001001/予防接種証明書-" & f.txtCreateDay.Text.Replace("/", "") & ".pdf"
+        Dim saved = File.ReadAllText(pdf)
         Assert.Contains("D6: YAMADA TARO   山田 太郎" & vbCrLf, saved)
         Assert.Contains("X6: December 27, 2002" & vbCrLf, saved)
         Assert.Contains("AI6: Male" & vbCrLf, saved)
@@ -24,6 +25,14 @@ Public Class PrintTests
         Assert.Contains("Q32: April 1, 2003  (2003/04/01)" & vbCrLf & "AC32: May 1, 2003  (2003/05/01)" & vbCrLf, saved)
         Assert.Contains("AA62: Ichiro Sato 佐藤一郎" & vbCrLf, saved)
         Assert.Contains("AA64: sato@example.jp" & vbCrLf, saved)
+
+        ' The same day again with fewer doses: the copy holds this printout alone.
+        f.txtHib1.Text = "" : f.txtHib2.Text = ""
+        f.cmdPrint.PerformClick()
+        Dim again = File.ReadAllText(pdf)
+        File.Delete(pdf)
+        f.cmdPrint.PerformClick()
+        Assert.Equal(File.ReadAllText(pdf), again)
     End Sub
 
 End Class

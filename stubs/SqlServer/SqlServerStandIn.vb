@@ -72,14 +72,16 @@ Module SqlServerStandIn
                         Case &H10   ' LOGIN7
                             db = Login(msg, w)
                             If db Is Nothing Then Send(s, w) : Exit Do
-                        Case 1, 3   ' SQL batch, RPC
+                        Case 1, 3, &HE   ' SQL batch, RPC, transaction manager request
                             If db Is Nothing Then Exit Do
                             Try
                                 If type = 1 Then
                                     Dim skip = BitConverter.ToInt32(msg, 0)   ' ALL_HEADERS
                                     RunSql(db, Encoding.Unicode.GetString(msg, skip, msg.Length - skip), Nothing, w)
-                                Else
+                                ElseIf type = 3 Then
                                     RunRpc(db, msg, w)
+                                Else
+                                    RunTransaction(db, msg, w)
                                 End If
                             Catch ex As Exception
                                 w.BaseStream.SetLength(0)
@@ -170,6 +172,23 @@ Module SqlServerStandIn
             k += 1
         End While
         RunSql(db, sql, ps, w)
+    End Sub
+
+    ' Begin (5), commit (7) or rollback (8) of the connection's one transaction, answered with the
+    ' ENVCHANGE (8, 9 or 10) that gives or ends its descriptor.
+    Private Sub RunTransaction(db As SqliteConnection, m As Byte(), w As BinaryWriter)
+        Dim request = BitConverter.ToUInt16(m, BitConverter.ToInt32(m, 0))   ' after ALL_HEADERS
+        Using cmd = db.CreateCommand()
+            cmd.CommandText = If(request = 5, "BEGIN", If(request = 7, "COMMIT", "ROLLBACK"))
+            cmd.ExecuteNonQuery()
+        End Using
+        w.Write(CByte(&HE3)) : w.Write(CUShort(11)) : w.Write(CByte(If(request = 5, 8, If(request = 7, 9, 10))))
+        If request = 5 Then
+            w.Write(CByte(8)) : w.Write(1L) : w.Write(CByte(0))
+        Else
+            w.Write(CByte(0)) : w.Write(CByte(8)) : w.Write(1L)
+        End If
+        Done(w, 0, 0, 0)
     End Sub
 
     Private Function ReadValue(r As BinaryReader) As Object

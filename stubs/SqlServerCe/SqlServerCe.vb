@@ -52,8 +52,26 @@ Namespace System.Data.SqlServerCe
             Inner.Close()
         End Sub
 
+        ' Closing the connection before Commit rolls the transaction back, as SQLite does.
+        Public Function BeginTransaction() As SqlCeTransaction
+            Return New SqlCeTransaction(Inner.BeginTransaction())
+        End Function
+
         Public Sub Dispose() Implements IDisposable.Dispose
             Inner.Dispose()
+        End Sub
+    End Class
+
+    ' SQLite's transaction covers its whole connection, so the commands need not hand it on.
+    Public Class SqlCeTransaction
+        Private ReadOnly t As SqliteTransaction
+
+        Friend Sub New(transaction As SqliteTransaction)
+            t = transaction
+        End Sub
+
+        Public Sub Commit()
+            t.Commit()
         End Sub
     End Class
 
@@ -63,6 +81,7 @@ Namespace System.Data.SqlServerCe
         Public Property CommandText As String
         Public Property CommandType As CommandType = CommandType.Text
         Public Property Connection As SqlCeConnection
+        Public Property Transaction As SqlCeTransaction
 
         Private Function Create() As SqliteCommand
             Return New SqliteCommand(CommandText, Connection.Inner)
