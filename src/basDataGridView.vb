@@ -66,11 +66,11 @@ Public Module basDataGridView
                 objDgv.Columns(wintIx).Width = wcolWidths.Widths(wintIx)
                 objDgv.Columns(wintIx).DisplayIndex = wcolWidths.DisplayIndex(wintIx)
             Next
-            If wsr IsNot Nothing Then wsr.Close()
 
         Catch ex As Exception
-            If wsr IsNot Nothing Then wsr.Close()
             SetColInfo = -1
+        Finally
+            If wsr IsNot Nothing Then wsr.Close()
         End Try
 
     End Function

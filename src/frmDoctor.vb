@@ -53,8 +53,8 @@ Public Class frmDoctor
         Try
             'データベースをオープン
             Ret = DB_Open_Compact()
-            ' The delete and the inserts run in one transaction: closing without the commit at the
-            ' end rolls them back, so a failure keeps the old rows.
+            ' The delete and the inserts run in one transaction: the close in Finally rolls them back
+            ' unless the commit at the end ran, so a failure keeps the old rows.
             If Ret = 0 Then SqlCeCmd.Transaction = SqlCeConn.BeginTransaction()
             '------------------------------------------------------------
             '          医師マスタ処理
@@ -107,7 +107,6 @@ Public Class frmDoctor
                                                 "エラー発生", _
                                                 MessageBoxButtons.OK, _
                                                 MessageBoxIcon.Warning)
-                                Ret = DB_Close_Compact()
                                 Exit Function
                             End If
                         End If
@@ -118,7 +117,6 @@ Public Class frmDoctor
                                                 "エラー発生", _
                                                 MessageBoxButtons.OK, _
                                                 MessageBoxIcon.Warning)
-                Ret = DB_Close_Compact()
                 Exit Function
             End If
             SqlCeCmd.Transaction.Commit()
@@ -128,11 +126,10 @@ Public Class frmDoctor
                             "エラー発生", _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Warning)
-            Ret = DB_Close_Compact()
             Exit Function
+        Finally
+            Ret = DB_Close_Compact()
         End Try
-
-        Ret = DB_Close_Compact()
     End Function
     ''' <summary>
     ''' SQL Server counterpart of Put_Data_Compact: replaces the doctor table with the grid rows,
@@ -153,7 +150,6 @@ Public Class frmDoctor
                                                 "エラー発生", _
                                                 MessageBoxButtons.OK, _
                                                 MessageBoxIcon.Warning)
-                Ret = DB_Close_SQL()
                 Exit Function
             End If
             With dgvData
@@ -175,11 +171,10 @@ Public Class frmDoctor
                             "エラー発生", _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Warning)
-            Ret = DB_Close_SQL()
             Exit Function
+        Finally
+            Ret = DB_Close_SQL()
         End Try
-
-        Ret = DB_Close_SQL()
     End Function
     Private Function Set_Data() As Integer
         Dim Ret As Integer = -1
