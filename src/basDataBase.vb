@@ -31,7 +31,7 @@ Module basDataBase
 
     ' --- 設定ファイル名 (実行ファイル名.ini) ---
     Public Function Get_SysFileName() As String
-        Get_SysFileName = Get_AppPath2() & "\" & Get_AppExeName2() & ".ini"
+        Get_SysFileName = Get_AppPath() & "\" & Get_AppExeName() & ".ini"
     End Function
 
     ' --- 設定値の取得 ---
@@ -143,8 +143,8 @@ Module basDataBase
     ''' Returns 0 on success and -1 on any error. With flag 1 the rows are left in SqlCeResultSet for
     ''' the caller to read and close.
     ''' </summary>
-    Public Function Execute_Query_Compact2(ByVal strwSQL As String, ByVal intRetFlag As Integer) As Integer
-        Execute_Query_Compact2 = -1
+    Public Function Execute_Query_Compact(ByVal strwSQL As String, ByVal intRetFlag As Integer) As Integer
+        Execute_Query_Compact = -1
         Try
             If SqlCeResultSet IsNot Nothing AndAlso Not SqlCeResultSet.IsClosed Then SqlCeResultSet.Close()
             SqlCeResultSet = Nothing
@@ -160,7 +160,7 @@ Module basDataBase
             Else
                 SqlCeResultSet = SqlCeCmd.ExecuteResultSet(ResultSetOptions.Scrollable)
             End If
-            Execute_Query_Compact2 = 0
+            Execute_Query_Compact = 0
         Catch ex As Exception
             Debug.Print(ex.Message)
         End Try

@@ -43,7 +43,7 @@ Public Module basDataGridView
             ' The file name joins the assembly, parent control and grid names, e.g.
             ' App_frmMain_dgvList.xml, so each grid on each screen has its own file. SaveColInfo
             ' must build the same name.
-            wstrFileName = basNetKyoutuu.Get_AppPath2() & "\" & _
+            wstrFileName = basNetKyoutuu.Get_AppPath() & "\" & _
                 My.Application.Info.AssemblyName & _
                 "_" & objDgv.Parent.Name & _
                 "_" & objDgv.Name & _
@@ -103,7 +103,7 @@ Public Module basDataGridView
             Dim wfs As System.IO.FileStream
             Dim wxmls As System.Xml.Serialization.XmlSerializer
 
-            wstrFileName = basNetKyoutuu.Get_AppPath2() & "\" & _
+            wstrFileName = basNetKyoutuu.Get_AppPath() & "\" & _
                 My.Application.Info.AssemblyName & _
                 "_" & objDgv.Parent.Name & _
                 "_" & objDgv.Name & _

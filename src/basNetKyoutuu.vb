@@ -138,12 +138,8 @@ Module basNetKyoutuu
         Return Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
     End Function
 
-    Public Function Get_AppPath2() As String
-        Return Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
-    End Function
-
     ' --- プログラム名（拡張子無し） ---
-    Public Function Get_AppExeName2() As String
+    Public Function Get_AppExeName() As String
         Return Path.GetFileNameWithoutExtension(System.Reflection.Assembly.GetExecutingAssembly().Location)
     End Function
 
@@ -199,13 +195,13 @@ Module basNetKyoutuu
     End Function
 
     '--------------------------------------------------------------------
-    ' Title : CovertData_YYYYMMDD2
+    ' Title : Convert_Date_YYYYMMDD
     '--------------------------------------------------------------------
     ' Function : 西暦・和暦の日付文字列を 年 区切り 月 区切り 日 にする。
-    ' Sample   : CovertData_YYYYMMDD2("H14.12.27", "") → 20021227
+    ' Sample   : Convert_Date_YYYYMMDD("H14.12.27", "") → 20021227
     ' Return   : 日付文字列（日付で無い時は ""）
     '--------------------------------------------------------------------
-    Public Function CovertData_YYYYMMDD2(ByVal strWDay As String, ByVal strSeparator As String) As String
+    Public Function Convert_Date_YYYYMMDD(ByVal strWDay As String, ByVal strSeparator As String) As String
         Dim datWDay As Date
         '
         If Not Parse_Date(strWDay, datWDay) Then Return ""

@@ -140,7 +140,7 @@ Module basSOLMELIO
         ' Dynamics/DataFile key, so both must build the path alike.
         strFilePath = System.Windows.Forms.Application.StartupPath()
         If Not strFilePath.EndsWith("\") Then strFilePath += "\"
-        strFilePath += basNetKyoutuu.Get_AppExeName2 & ".ini"
+        strFilePath += basNetKyoutuu.Get_AppExeName & ".ini"
 
         'クライアント情報取得
         API_Result = basNetKyoutuu.GetPrivateProfileString("Dynamics", "DataFile", "", sb, sb.Capacity, strFilePath)
@@ -193,7 +193,7 @@ Module basSOLMELIO
         '　ファイルパスの格納フォルダ決定
         strFilePath = System.Windows.Forms.Application.StartupPath()
         If Not strFilePath.EndsWith("\") Then strFilePath += "\"
-        strFilePath += basNetKyoutuu.Get_AppExeName2 & ".ini"
+        strFilePath += basNetKyoutuu.Get_AppExeName & ".ini"
 
         API_Result = basNetKyoutuu.WritePrivateProfileString("Dynamics", "DataFile", strSolmelioDBName, strFilePath)
 

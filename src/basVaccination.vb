@@ -122,7 +122,7 @@ Module basVaccination
         End If
         '
         ' --- XLSファイルを開く ---
-        strXLSFile = Get_AppPath2() & "\" & "予防接種証明書.xls"
+        strXLSFile = Get_AppPath() & "\" & "予防接種証明書.xls"
         '
         ' --- レポート用のメンバ設定 ---
         XlsReportCtrl1 = frmMain.XlsReportCtrl1
@@ -417,7 +417,7 @@ Module basVaccination
         strBuffer.Capacity = 256
         '
         ' --- データの取得 ---
-        strFileName = Get_AppPath2() & "\Vaccination.ini"
+        strFileName = Get_AppPath() & "\Vaccination.ini"
         ' The buffer holds 256 characters, so the API returns at most 255 characters of a value. A
         ' missing key gives the empty default. The same buffer is reused, and each call replaces
         ' its contents.
@@ -455,7 +455,7 @@ Module basVaccination
         Cursor.Current = Cursors.WaitCursor
         '
         ' --- データの設定 ---
-        strFileName = Get_AppPath2() & "\Vaccination.ini"
+        strFileName = Get_AppPath() & "\Vaccination.ini"
         ' The section and key names must match Get_Sys exactly or the settings will not be read
         ' back.
         Result = WritePrivateProfileString("Option", "UserName", strUserName, strFileName)
@@ -509,7 +509,7 @@ Module basVaccination
             ' changes, as long as the Japanese name is unchanged.
             strWDoctor = strDoctorName_English(intWCode) & " && " & strDoctorName(intWCode)
             '
-            strBirthday = CovertData_YYYYMMDD2(.txtBirthday.Text, "")
+            strBirthday = Convert_Date_YYYYMMDD(.txtBirthday.Text, "")
             '
             strKey = .txtCode.Text
             '
@@ -806,9 +806,9 @@ Module basVaccination
         strSQL = "DELETE FROM 予防接種データ WHERE 患者番号='" & Convert_SQLText(strWCode) & "'"
         ' The old row for this patient number is deleted before the insert, so saving again
         ' replaces the record and keeps one row per patient.
-        intWResult = Execute_Query_Compact2(strSQL, 0)
+        intWResult = Execute_Query_Compact(strSQL, 0)
         '
-        intWResult = Execute_Query_Compact2(strWData, 0)
+        intWResult = Execute_Query_Compact(strWData, 0)
         If intWResult = 0 Then SqlCeCmd.Transaction.Commit()
         intWResult = DB_Close_Compact()
         '
@@ -944,7 +944,7 @@ Module basVaccination
             ' --- データベースに接続、及び関係情報の取得 ---
             intResult = DB_Open_Compact()
             If intResult = 0 Then
-                intResult = Execute_Query_Compact2(strSQL, 1)
+                intResult = Execute_Query_Compact(strSQL, 1)
                 ' --- データの設定 ---
                 If SqlCeResultSet IsNot Nothing AndAlso SqlCeResultSet.HasRows Then
                     intWCount = 0
@@ -1003,7 +1003,7 @@ Module basVaccination
             ' The shared Compact connection string is pointed at the master file for the duration
             ' of this load. It is restored after End Try, so the restore also runs when an
             ' exception is caught.
-            strConnectionStringCE = " Data Source = " & Get_AppPath2() & "\VaccinationMaster.sdf; Password =<DB_PASSWORD>;"
+            strConnectionStringCE = " Data Source = " & Get_AppPath() & "\VaccinationMaster.sdf; Password =<DB_PASSWORD>;"
             '
             ' --- 変数の初期化 ---
             For intWCount = 0 To 100
@@ -1024,7 +1024,7 @@ Module basVaccination
             ' --- データベースに接続、及び関係情報の取得 ---
             intResult = DB_Open_Compact()
             If intResult = 0 Then
-                intResult = Execute_Query_Compact2(strSQL, 1)
+                intResult = Execute_Query_Compact(strSQL, 1)
                 ' --- データの設定 ---
                 If SqlCeResultSet IsNot Nothing AndAlso SqlCeResultSet.HasRows Then
                     intWCount = 0
@@ -1093,7 +1093,7 @@ Module basVaccination
             '
             ' --- データベースに接続、及び関係情報の取得 ---
             intResult = DB_Open_Compact()
-            intResult = Execute_Query_Compact2(strWData, 1)
+            intResult = Execute_Query_Compact(strWData, 1)
             ' --- データの設定 ---
             If SqlCeResultSet IsNot Nothing AndAlso SqlCeResultSet.HasRows Then
                 With frmMain
@@ -1701,9 +1701,9 @@ Module basVaccination
         Dim strFileName_SOLMELIO As String
         '
         ' --- ホストコンピュータに関係情報の読込み ---
-        strFileName_ORCA = Get_AppPath2() & "\orca.dat"
-        strFileName_MedicomKai = Get_AppPath2() & "\medicom.dat"
-        strFileName_SOLMELIO = Get_AppPath2() & "\solmelio.dat"
+        strFileName_ORCA = Get_AppPath() & "\orca.dat"
+        strFileName_MedicomKai = Get_AppPath() & "\medicom.dat"
+        strFileName_SOLMELIO = Get_AppPath() & "\solmelio.dat"
         '
         If File.Exists(strFileName_ORCA) = True Then
             '

@@ -62,7 +62,7 @@ Public Class frmDoctor
             Sql_Msg = "DELETE FROM 医師"
             ' All existing rows are deleted before any insert, and a 0 result is the only one
             ' treated as success here.
-            Ret = Execute_Query_Compact2(Sql_Msg, 0)
+            Ret = Execute_Query_Compact(Sql_Msg, 0)
             If Ret = 0 Then
                 '全件削除実行時
                 With dgvData
@@ -101,7 +101,7 @@ Public Class frmDoctor
                             SubSql_Msg = " Values (" & str医師名 & "," _
                                                      & str医師名英 & "," _
                                                      & strEmail & ")"
-                            Ret = Execute_Query_Compact2(Sql_Msg & SubSql_Msg, 0)
+                            Ret = Execute_Query_Compact(Sql_Msg & SubSql_Msg, 0)
                             If Ret = -1 Then
                                 MessageBox.Show("データが保存できません。", _
                                                 "エラー発生", _

@@ -185,7 +185,7 @@ Partial Public Class frmMain
 
     Private Sub mnuHelpManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpManual.Click
         ' Process.Start opens the PDF with whatever program Windows associates with the file type.
-        System.Diagnostics.Process.Start(Get_AppPath2() & "\manual.pdf")
+        System.Diagnostics.Process.Start(Get_AppPath() & "\manual.pdf")
     End Sub
 
     Private Sub mnuHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpAbout.Click

@@ -8,7 +8,7 @@ Public Class frmOption
     Private Sub cmdSansyo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSansyo.Click
         Dim strName As String
 
-        strName = Get_Forder("データを保存するフォルダー", Get_AppPath2())
+        strName = Get_Forder("データを保存するフォルダー", Get_AppPath())
 
         ' An empty result keeps the current folder text.
         If strName.Length > 0 Then

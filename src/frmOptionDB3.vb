@@ -9,7 +9,7 @@ Public Class frmOptionDB3
     Private Sub cmdSansyo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSansyo.Click
         Dim strFileName As String
 
-        strFileName = Get_FileName(strDefaultFileName, Get_AppPath2(), "データファイル(*.sdf)|*.sdf|すべてのファイル(*.*)|*.*", "データベースファイル")
+        strFileName = Get_FileName(strDefaultFileName, Get_AppPath(), "データファイル(*.sdf)|*.sdf|すべてのファイル(*.*)|*.*", "データベースファイル")
         ' An empty result leaves the current path in place.
         If strFileName.Length > 0 Then
             txtDB.Text = strFileName

@@ -29,8 +29,8 @@ Public Class frmSearch
         If dgvData.Rows.Count = 0 Then Exit Sub
         Dim cells As System.Drawing.Point = dgvData.CurrentCellAddress
         rowIndex = cells.Y
-        ' Cell 0 holds the patient number as set by Set_Data or Set_Data2. It must parse as an
-        ' integer, because it names the certificate folder below.
+        ' Cell 0 holds the patient number as set by Set_Data_Compact or Set_Data_SQL. It must parse
+        ' as an integer, because it names the certificate folder below.
         strRes = dgvData.Rows(rowIndex).Cells(0).Value.ToString
         RecNo = Integer.Parse(strRes)
 
@@ -80,7 +80,7 @@ Public Class frmSearch
 
         ' This is only the suggested name. The user chooses the actual path in the dialog.
         strFile = "予防接種証明書-" + DateTime.Now.ToString("yyyyMMdd-HHmmss") + ".csv"
-        strPath = Get_FileName(strFile, Get_AppPath2(), "CSVファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*", "保存ファイル名")
+        strPath = Get_FileName(strFile, Get_AppPath(), "CSVファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*", "保存ファイル名")
 
         ' An empty path from the dialog means no file was chosen, so nothing is exported.
         If strPath.Length > 0 Then
@@ -163,11 +163,11 @@ Public Class frmSearch
         cmdSearch.Enabled = False
         If intDBType = 1 Then
             Res = DB_Open_SQL()
-            Res = Set_Data2(strSQL & strCondition)
+            Res = Set_Data_SQL(strSQL & strCondition)
             Res = DB_Close_SQL()
         Else
             Res = DB_Open_Compact()
-            Res = Set_Data(strSQL & strCondition)
+            Res = Set_Data_Compact(strSQL & strCondition)
             Res = DB_Close_Compact()
         End If
         cmdSearch.Enabled = True
@@ -201,10 +201,10 @@ Public Class frmSearch
 
     ''' <summary>
     ''' Fills the grid from the SQL Server Compact result set for the given query. The shared
-    ''' SqlCeResultSet is set by Execute_Query_Compact2. Returns 0 once loading finishes, including
+    ''' SqlCeResultSet is set by Execute_Query_Compact. Returns 0 once loading finishes, including
     ''' when nothing matched.
     ''' </summary>
-    Private Function Set_Data(ByVal strWSQL As String) As Integer
+    Private Function Set_Data_Compact(ByVal strWSQL As String) As Integer
         Dim RecordCount As Integer = 0
         Dim intWRow As Integer = 0
         Dim i As Integer = 0
@@ -226,7 +226,7 @@ Public Class frmSearch
                 .Visible = True
             End With
 
-            Set_Data = Execute_Query_Compact2(strWSQL, 1)
+            Set_Data_Compact = Execute_Query_Compact(strWSQL, 1)
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
             If Not SqlCeResultSet Is Nothing Then
                 ' With no matching rows the grid simply stays empty after the clear above.
@@ -339,7 +339,7 @@ Public Class frmSearch
                     SqlCeResultSet.Close()
                 End If
             End If
-            Set_Data = 0
+            Set_Data_Compact = 0
         Catch ex As Exception
             dgvData.Visible = True
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
@@ -351,11 +351,11 @@ Public Class frmSearch
 
 
     ''' <summary>
-    ''' SQL Server counterpart of Set_Data, reading the shared sqlDataRdr set by Execute_Query. Its
-    ''' column-to-cell mapping must stay identical to Set_Data so both databases fill the same grid
+    ''' SQL Server counterpart of Set_Data_Compact, reading the shared sqlDataRdr set by Execute_Query. Its
+    ''' column-to-cell mapping must stay identical to Set_Data_Compact so both databases fill the same grid
     ''' layout.
     ''' </summary>
-    Private Function Set_Data2(ByVal strWSQL As String) As Integer
+    Private Function Set_Data_SQL(ByVal strWSQL As String) As Integer
         Dim RecordCount As Integer = 0
         Dim intWRow As Integer = 0
         Dim i As Integer = 0
@@ -375,7 +375,7 @@ Public Class frmSearch
                 .Visible = True
             End With
 
-            Set_Data2 = Execute_Query(strWSQL, 1)
+            Set_Data_SQL = Execute_Query(strWSQL, 1)
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
             If Not sqlDataRdr Is Nothing Then
                 If sqlDataRdr.HasRows Then
@@ -473,7 +473,7 @@ Public Class frmSearch
                     sqlDataRdr.Close()
                 End If
             End If
-            Set_Data2 = 0
+            Set_Data_SQL = 0
         Catch ex As Exception
             dgvData.Visible = True
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default

@@ -7,7 +7,7 @@ Public Class frmSolmelioSetting
     Private Sub cmdSansyo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSansyo.Click
         Dim strFileName As String
 
-        strFileName = Get_FileName("", Get_AppPath2(), "データファイル(*.mdb)|*.mdb|すべてのファイル(*.*)|*.*", "Dynamicsのデータファイル")
+        strFileName = Get_FileName("", Get_AppPath(), "データファイル(*.mdb)|*.mdb|すべてのファイル(*.*)|*.*", "Dynamicsのデータファイル")
         ' An empty result leaves the current path in place.
         If strFileName.Length > 0 Then
             txtDataFile.Text = strFileName

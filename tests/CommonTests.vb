@@ -103,19 +103,19 @@ Public Class CommonTests
         Assert.Equal("", Convert_Date2English_string("H14.13.27", 0))
         Assert.Equal("", Convert_Date2English_string("abc", 0))
 
-        Assert.Equal("19800102", CovertData_YYYYMMDD2("S55/1/2", ""))
-        Assert.Equal("2002-12-27", CovertData_YYYYMMDD2("2002/12/27", "-"))
-        Assert.Equal("", CovertData_YYYYMMDD2("", ""))
+        Assert.Equal("19800102", Convert_Date_YYYYMMDD("S55/1/2", ""))
+        Assert.Equal("2002-12-27", Convert_Date_YYYYMMDD("2002/12/27", "-"))
+        Assert.Equal("", Convert_Date_YYYYMMDD("", ""))
     End Sub
 
     <Fact>
     Public Sub TheHostTypeComesFromTheMarkerFile()
         Assert.Equal(4, Get_Host_Type())
-        File.WriteAllText(Get_AppPath2() & "/medicom.dat", "")
+        File.WriteAllText(Get_AppPath() & "/medicom.dat", "")
         Try
             Assert.Equal(2, Get_Host_Type())
         Finally
-            File.Delete(Get_AppPath2() & "/medicom.dat")
+            File.Delete(Get_AppPath() & "/medicom.dat")
         End Try
     End Sub
 

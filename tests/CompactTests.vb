@@ -209,7 +209,7 @@ Public Class CompactTests
                                  Find(Of RadioButton)(dlg, "optCompact").Checked = True
                                  Find(Of TextBox)(dlg, "txtDB").Text = Path.Combine(Path.GetTempPath(), "missing.sdf")
                                  Find(Of Button)(dlg, "cmdTest").PerformClick()
-                                 Find(Of TextBox)(dlg, "txtDB").Text = Get_AppPath2() & "\Vaccination.sdf"
+                                 Find(Of TextBox)(dlg, "txtDB").Text = Get_AppPath() & "\Vaccination.sdf"
                                  Find(Of Button)(dlg, "cmdTest").PerformClick()
                                  Find(Of TextBox)(dlg, "txtPass").Text = "new password"
                                  Find(Of Button)(dlg, "cmdSave").PerformClick()
@@ -220,7 +220,7 @@ Public Class CompactTests
         Assert.Equal({"接続できません", "正常に接続できました。"}, d.Messages)
         strDBFileNameCE = "" : strSQLCEPassword = ""
         Get_Sys_Compact()
-        Assert.Equal({Get_AppPath2() & "\Vaccination.sdf", "new password"}, {strDBFileNameCE, strSQLCEPassword})
+        Assert.Equal({Get_AppPath() & "\Vaccination.sdf", "new password"}, {strDBFileNameCE, strSQLCEPassword})
     End Sub
 
 End Class

@@ -19,7 +19,7 @@ Friend Module Program
     ' A fresh copy of the Vaccination.sdf that the build puts beside the program, with one doctor.
     Public Function NewCompactDb() As String
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".sdf")
-        File.Copy(Get_AppPath2() & "/Vaccination.sdf", path)
+        File.Copy(Get_AppPath() & "/Vaccination.sdf", path)
         Using cn As New SqliteConnection("Data Source=" & path), cmd = cn.CreateCommand()
             cn.Open()
             cmd.CommandText = "INSERT INTO 医師 VALUES ('佐藤一郎', 'Ichiro Sato', 'sato@example.jp')"
@@ -34,7 +34,7 @@ Friend Module Program
         Using cn As New SqliteConnection("Data Source=" & path)
             cn.Open()
             Using cmd = cn.CreateCommand()
-                cmd.CommandText = File.ReadAllText(Get_AppPath2() & "/host.sql")
+                cmd.CommandText = File.ReadAllText(Get_AppPath() & "/host.sql")
                 For Each values In patientValues
                     cmd.CommandText &= ";INSERT INTO 患者マスター VALUES (" & values & ")"
                 Next
@@ -82,8 +82,8 @@ Friend Module Program
     Public Sub CloseMain()
         BeltaDor.My.MyProject.Forms.frmMain = Nothing
         File.Delete(Get_SysFileName())
-        File.Delete(Application.StartupPath & "/" & Get_AppExeName2() & ".ini")
-        File.Delete(Get_AppPath2() & "/Vaccination.ini")
+        File.Delete(Application.StartupPath & "/" & Get_AppExeName() & ".ini")
+        File.Delete(Get_AppPath() & "/Vaccination.ini")
         SolmelioConn?.Close()
     End Sub
 
