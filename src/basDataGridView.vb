@@ -16,8 +16,6 @@ Public Module basDataGridView
       ByVal objDgv As DataGridView _
     ) As Integer
 
-        Const FUNC_NAME As String = "SetColInfo"
-
         '------------------------------------------------------------------------------
         '機能：対象のColumns.Widthsを読み込む
         '
@@ -78,8 +76,6 @@ Public Module basDataGridView
     Public Function SaveColInfo( _
       ByVal objDgv As DataGridView _
     ) As Integer
-
-        Const FUNC_NAME As String = "SaveColInfo"
 
         '------------------------------------------------------------------------------
         '機能：対象のColumns.Widthsを保存する

@@ -65,16 +65,12 @@ Module basSOLMELIO
     End Function
 
     Public Function Create_ConnectionStringSolmelio(ByVal strWDBPass As String) As String
-        Dim YenMrk As String
-
         ' Wraps the path in double quotes so a path containing spaces stays one Data Source value.
-        YenMrk = Chr(34)    '  “" 変換
-
         ' With an empty password, the Jet password key is left out entirely.
         If strWDBPass.Length = 0 Then
-            Create_ConnectionStringSolmelio = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & YenMrk & strSolmelioDBName & YenMrk
+            Create_ConnectionStringSolmelio = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ControlChars.Quote & strSolmelioDBName & ControlChars.Quote
         Else
-            Create_ConnectionStringSolmelio = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & YenMrk & strSolmelioDBName & YenMrk & ";Jet OLEDB:Database Password=" & strWDBPass
+            Create_ConnectionStringSolmelio = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & ControlChars.Quote & strSolmelioDBName & ControlChars.Quote & ";Jet OLEDB:Database Password=" & strWDBPass
         End If
 
     End Function
@@ -108,7 +104,7 @@ Module basSOLMELIO
 
             ' *** NonQuery実行
             If intRetFlag = 0 Then
-                Execute_Query_Solmelio = CInt(SolmelioCmd.ExecuteNonQuery)
+                Execute_Query_Solmelio = SolmelioCmd.ExecuteNonQuery
             Else
                 ' *** Query実行
                 SolmelioDataRdr = SolmelioCmd.ExecuteReader()
@@ -175,7 +171,7 @@ Module basSOLMELIO
         If intRtn = 0 AndAlso SolmelioDataRdr IsNot Nothing AndAlso SolmelioDataRdr.HasRows Then
             ' Only the first row, the newest date, is read.
             Do While SolmelioDataRdr.Read
-                Get_ZenkaiSyohoDay = CStr(SolmelioDataRdr("受診日").ToString)
+                Get_ZenkaiSyohoDay = SolmelioDataRdr("受診日").ToString
                 '1行のみ
                 Exit Do
             Loop

@@ -57,22 +57,12 @@ Module basVaccination
     Public Function Print_Sheet() As Integer
         '
         ' --- 変数の定義 ---
-        Dim strUserAddress2 As String = ""
-        Dim strUserAddress3 As String = ""
-        '
-        Dim strUserZip As String = ""
-        Dim strUserTel2 As String = ""
-        Dim strUserFax2 As String = ""
-        '
         Dim strTitle As String
         Dim strDate As String
-        '
-        Dim strPDFName As String
         '
         Dim intWResult As Integer
         Dim blnWResult As Boolean
         Dim intWCode As Integer
-        Dim intSaveForderFlag As Integer
 
         Dim strTempForderName As String
         Dim strTempFileName As String
@@ -85,14 +75,6 @@ Module basVaccination
         Dim strDoctor As String
         '
         Dim XlsReportCtrl1 As VBReport.XlsReportCtrl.XlsReportCtrl
-        '
-        strPDFName = ""
-        strUserAddress2 = ""
-        strUserAddress3 = ""
-        strUserZip = ""
-        strUserTel2 = ""
-        strUserFax2 = ""
-        strPDFName = ""
         '
         strTitle = "予防接種証明書"
         ' The patient code box must hold an integer. Integer.Parse throws on empty or non-numeric
@@ -107,9 +89,7 @@ Module basVaccination
                 strTempForderName = strSaveForderName & "\" & Format(Fix(intWCode / 1000) * 1000, "000000000") & "\" _
                                   & Format(Fix(intWCode / 100) * 100, "000000000") & "\" _
                                   & Format(intWCode, "000000000")
-                intSaveForderFlag = 1
             Else
-                intSaveForderFlag = 0
                 strTempForderName = ""
             End If
             If strTempForderName.Length > 0 Then
@@ -488,15 +468,11 @@ Module basVaccination
         Dim strSQL2 As String = ""
         '
         Dim strKey As String
-        Dim strWData As String
-        Dim strWData_Comment As String
         '
         ' --- 初期設定 ---
         strSQL1 = ""
         strSQL2 = ""
         strKey = ""
-        strWData = ""
-        strWData_Comment = ""
         '
         With frmMain
             '
@@ -1081,13 +1057,8 @@ Module basVaccination
         ' Runs the given SELECT against the Compact database and copies the first row into the
         ' form. Returns 0 when a row is found, and -1 when there is none or an exception is
         ' caught.
-        Dim intWCount As Integer
-        Dim intWID As Integer
-        '
         Dim strDoctor As String
         Dim strDoctor2() As String
-        '
-        intWCount = 0
         '
         Try
             '
@@ -1350,13 +1321,8 @@ Module basVaccination
         '
         Dim intResult As Integer
         ' Does the same as Show_Data_Compact but reads through the SQL Server reader.
-        Dim intWCount As Integer
-        Dim intWID As Integer
-        '
         Dim strDoctor As String
         Dim strDoctor2() As String
-        '
-        intWCount = 0
         '
         Try
             '
@@ -1630,7 +1596,6 @@ Module basVaccination
     ' --- データ変換 ---
     Public Function Convert_PrintData(ByVal strWData As String) As String
         '
-        Dim strData As String
         ' Turns a stored dose value into the two-line form used by the four DPT rows and the date
         ' column of the antibody rows.
         Dim strData2() As String
@@ -1638,10 +1603,8 @@ Module basVaccination
         '
         Convert_PrintData = ""
         '
-        strData = ""
         If strWData.Length > 0 Then
-            strData = strWData
-            strData2 = strData.Split("&"c)
+            strData2 = strWData.Split("&"c)
             ' The value must hold "first && second". Splitting on '&' yields the parts at indexes
             ' 0 and 2, which are printed on two lines. For example, "a && b" prints "a", a new
             ' line, then "b". A value with fewer than two '&' characters raises
@@ -1655,17 +1618,14 @@ Module basVaccination
     ' --- データ変換 ---
     Public Function Convert_PrintData2(ByVal strWData As String) As String
         '
-        Dim strData As String
         ' Turns a stored dose value into the single-line form used by most vaccine rows.
         Dim strData2() As String
 
         '
         Convert_PrintData2 = ""
         '
-        strData = ""
         If strWData.Length > 0 Then
-            strData = strWData
-            strData2 = strData.Split("&"c)
+            strData2 = strWData.Split("&"c)
             ' The value is split the same way but printed on one line with the second part in
             ' brackets. For example, "a && b" prints "a  (b)".
             Convert_PrintData2 = strData2(0).Trim & "  (" & strData2(2).Trim & ")"
@@ -1691,8 +1651,6 @@ Module basVaccination
     Public Function Get_Host_Type() As Integer
         '
         ' --- 変数の定義 ---
-        Dim strTempDBName() As String
-        '
         Dim intResult As Integer = 0
         ' Returns the type from the first marker file found in the application folder: orca.dat
         ' gives 1, medicom.dat 2, solmelio.dat 3, and none of them gives 4.

@@ -52,10 +52,8 @@ Public Class frmCreatBCG
     ' Comment       : BCG時薬剤選択テンプレート呼び出し
     '
     Private Function Set_Data() As Integer
-        Dim intIndex As Integer = -1
         Dim intCount As Integer
         Dim intAdd As Integer = -1
-        Dim intLoop As Integer = 0
 
         Try
             With dgvData
@@ -71,7 +69,6 @@ Public Class frmCreatBCG
 
                     End If
 
-                    intLoop = intLoop + 1
                     System.Windows.Forms.Application.DoEvents()
 
                 Next

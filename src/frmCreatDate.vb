@@ -70,10 +70,8 @@ Public Class frmCreatDate
     '*************************************************
     Private Function Set_Data() As Integer
 
-        Dim intIndex As Integer = -1
         Dim intCount As Integer
         Dim intDataCount As Integer = -1
-        Dim intTotalCount As Integer = 0
 
         Try
 
@@ -91,9 +89,6 @@ Public Class frmCreatDate
                         ' entry 3 shows as "03-...".
                         .Rows(intDataCount).Cells(0).Value = intCount.ToString("00") & "-" & basVaccination.strCommentTime(intCount)
                     End If
-
-                    '処理済みカウントの更新
-                    intTotalCount = intTotalCount + 1
 
                     Application.DoEvents()
 

@@ -25,11 +25,10 @@ Public Class frmCreatDate2
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
 
         Dim strWork As String, strDay As String
-        Dim intKeyst As Integer, intAdChar As Integer
+        Dim intAdChar As Integer
 
         strWork = ""
         strDay = ""
-        intKeyst = 0
         intAdChar = 0
 
         ' --- チェックルーチン ( 日付 ) ----------------------------------------------------------------------------------------------------------------------------------------

@@ -99,9 +99,7 @@ Public Class frmCreatMantoux
 
     Private Function Set_Data() As Integer
         Dim intR As Integer = -1
-        Dim intTot As Integer = -1
         Dim intCnt As Integer
-        Dim intC As Integer = 0
 
         Try
             With Me.dgvData
@@ -115,7 +113,6 @@ Public Class frmCreatMantoux
                         ' "03-".
                         .Rows(intR).Cells(1).Value = intCnt.ToString("00") & "-" & strMantoux(intCnt)
                     End If
-                    intC = intC + 1
                     Application.DoEvents()
                 Next
                 .Visible = True

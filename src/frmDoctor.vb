@@ -6,15 +6,6 @@ Public Class frmDoctor
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim Ret As Integer
-        Dim Sql_Msg As String = ""
-        Dim SubSql_Msg As String = ""
-        Dim iLoop As Integer = 0
-        Dim RowCount As Integer = 0
-        Dim str医師名 As String = ""
-        Dim str医師名英 As String = ""
-        Dim strEmail As String = ""
-        Dim str管理者 As String = ""
-        Dim str管理者PW As String = ""
 
         'レコードが１件もない場合、処理しない
         If Me.dgvData.Rows.Count > 1 Then
@@ -42,8 +33,6 @@ Public Class frmDoctor
         Dim str医師名 As String = ""
         Dim str医師名英 As String = ""
         Dim strEmail As String = ""
-        Dim str管理者 As String = ""
-        Dim str管理者PW As String = ""
 
         'レコードが１件もない場合、処理しない
         If Me.dgvData.Rows.Count <= 1 Then
@@ -177,10 +166,8 @@ Public Class frmDoctor
         End Try
     End Function
     Private Function Set_Data() As Integer
-        Dim Ret As Integer = -1
         Dim iLoop As Integer = 0
         Dim RowCount As Integer = -1
-        Dim DoEventCount As Integer = 0
         Try
             With dgvData
                 ' The grid stays hidden while rows are added and is shown again after the loop.
@@ -197,7 +184,6 @@ Public Class frmDoctor
                         .Rows(RowCount).Cells(1).Value = strDoctorName_English(iLoop)
                         .Rows(RowCount).Cells(2).Value = strDoctor_Email(iLoop)
                     End If
-                    DoEventCount += 1
                     Application.DoEvents()
                 Next iLoop
                 .Visible = True

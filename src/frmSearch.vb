@@ -13,7 +13,6 @@ Public Class frmSearch
     ''' strSaveForderName.
     ''' </summary>
     Private Sub cmdDisp_Click(sender As System.Object, e As System.EventArgs) Handles cmdDisp.Click
-        Dim Res As Integer
         Dim strRes As String
         Dim strDate As String
         Dim RecNo As Integer
@@ -23,12 +22,11 @@ Public Class frmSearch
 
         strDate = ""
         strFilename = ""
-        Res = 0
 
         ' Nothing to open when the search returned no rows.
         If dgvData.Rows.Count = 0 Then Exit Sub
-        Dim cells As System.Drawing.Point = dgvData.CurrentCellAddress
-        rowIndex = cells.Y
+        Dim cellAddress As System.Drawing.Point = dgvData.CurrentCellAddress
+        rowIndex = cellAddress.Y
         ' Cell 0 holds the patient number as set by Set_Data_Compact or Set_Data_SQL. It must parse
         ' as an integer, because it names the certificate folder below.
         strRes = dgvData.Rows(rowIndex).Cells(0).Value.ToString
@@ -205,13 +203,9 @@ Public Class frmSearch
     ''' when nothing matched.
     ''' </summary>
     Private Function Set_Data_Compact(ByVal strWSQL As String) As Integer
-        Dim RecordCount As Integer = 0
         Dim intWRow As Integer = 0
         Dim i As Integer = 0
-        Dim c As Integer = 0
         Dim strBirthday As String = ""
-        Dim strChildName As String = ""
-        Dim strGender As String = ""
 
         Try
             With dgvData
@@ -232,7 +226,6 @@ Public Class frmSearch
                 ' With no matching rows the grid simply stays empty after the clear above.
                 If SqlCeResultSet.HasRows Then
                     intWRow = -1
-                    RecordCount = 0
                     With dgvData
                         .Visible = False
                         ' Loops while Read returns True. Each pass adds exactly one grid row.
@@ -329,7 +322,6 @@ Public Class frmSearch
                             .Rows(intWRow).Cells(59).Value = SqlCeResultSet("ツ反日付").ToString.Trim
                             .Rows(intWRow).Cells(60).Value = SqlCeResultSet("ツ反結果").ToString.Trim
 
-                            RecordCount = RecordCount + 1
                             ' Lets the window repaint and process input between rows while a long
                             ' result loads.
                             System.Windows.Forms.Application.DoEvents()
@@ -356,13 +348,9 @@ Public Class frmSearch
     ''' layout.
     ''' </summary>
     Private Function Set_Data_SQL(ByVal strWSQL As String) As Integer
-        Dim RecordCount As Integer = 0
         Dim intWRow As Integer = 0
         Dim i As Integer = 0
-        Dim c As Integer = 0
         Dim strBirthday As String = ""
-        Dim strChildName As String = ""
-        Dim strGender As String = ""
 
         Try
             With dgvData
@@ -380,7 +368,6 @@ Public Class frmSearch
             If Not sqlDataRdr Is Nothing Then
                 If sqlDataRdr.HasRows Then
                     intWRow = -1
-                    RecordCount = 0
                     With dgvData
                         .Visible = False
                         ' Loops while Read returns True. Each pass adds exactly one grid row.
@@ -465,7 +452,6 @@ Public Class frmSearch
                             .Rows(intWRow).Cells(59).Value = sqlDataRdr("ツ反日付").ToString.Trim
                             .Rows(intWRow).Cells(60).Value = sqlDataRdr("ツ反結果").ToString.Trim
 
-                            RecordCount = RecordCount + 1
                             System.Windows.Forms.Application.DoEvents()
                         Loop
                         .Visible = True
