@@ -1,6 +1,6 @@
 Imports BeltaDor
 
-' The Help menu's About box (issue 8).
+' The Help menu's About box.
 Public Class AboutTests
     Inherits BaseTest
 

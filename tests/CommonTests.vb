@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Text
 Imports BeltaDor
 
-' The jobs that rest on basNetKyoutuu (issue 4): the Options dialog, the romaji box, the five
+' The jobs that rest on basNetKyoutuu: the Options dialog, the romaji box, the five
 ' entry dialogs, and the date, romaji and profile rules beneath them.
 Public Class CommonTests
     Inherits BaseTest

@@ -2,8 +2,8 @@ Imports System.IO
 Imports Mono.Data.Sqlite
 Imports BeltaDor
 
-' The record jobs on the local (SQL Server Compact) database (issue 5) and the search that starts
-' from blank boxes (issue 9).
+' The record jobs on the local (SQL Server Compact) database and the search that starts
+' from blank boxes.
 Public Class CompactTests
     Inherits BaseTest
 

@@ -1,6 +1,6 @@
 Imports BeltaDor
 
-' The host patient register through the OleDb stand-in, and its settings dialog (issue 7).
+' The host patient register through the OleDb stand-in, and its settings dialog.
 Public Class HostTests
     Inherits BaseTest
 

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports BeltaDor
 
-' Print_Sheet through the main window's Print button, with the report control's stand-in (issue 3).
+' Print_Sheet through the main window's Print button, with the report control's stand-in.
 Public Class PrintTests
     Inherits BaseTest
 

@@ -1,6 +1,6 @@
 Imports BeltaDor
 
-' SQL Server mode against the stand-in server that .ci/run starts (issue 6).
+' SQL Server mode against the stand-in server that .ci/run starts.
 Public Class SqlServerTests
     Inherits BaseTest
 

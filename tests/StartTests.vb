@@ -1,7 +1,7 @@
 Imports System.IO
 Imports BeltaDor
 
-' The start (issue 2) and the licence and trial dialog (issue 8).
+' The start and the licence and trial dialog.
 Public Class StartTests
     Inherits BaseTest
 
