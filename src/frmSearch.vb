@@ -343,9 +343,9 @@ Public Class frmSearch
 
 
     ''' <summary>
-    ''' SQL Server counterpart of Set_Data_Compact, reading the shared sqlDataRdr set by Execute_Query. Its
-    ''' column-to-cell mapping must stay identical to Set_Data_Compact so both databases fill the same grid
-    ''' layout.
+    ''' SQL Server counterpart of Set_Data_Compact, reading the shared sqlDataRdr set by
+    ''' Execute_Query. Its column-to-cell mapping must stay identical to Set_Data_Compact so both
+    ''' databases fill the same grid layout.
     ''' </summary>
     Private Function Set_Data_SQL(ByVal strWSQL As String) As Integer
         Dim intWRow As Integer = 0
